@@ -137,6 +137,22 @@ namespace cctalk
 			}
 		}
 		
+		event _IcctalkPMEvents_TransferEventHandler _IcctalkPMEvents_Event.Transfer
+		{
+			add { add_Transfer(value); }
+			remove { remove_Transfer(value); }
+		}
+		event _IcctalkPMEvents_CoinEventEventHandler _IcctalkPMEvents_Event.CoinEvent
+		{
+			add { add_CoinEvent(value); }
+			remove { remove_CoinEvent(value); }
+		}
+		event _IcctalkPMEvents_ErrorEventHandler _IcctalkPMEvents_Event.Error
+		{
+			add { add_Error(value); }
+			remove { remove_Error(value); }
+		}
+		
 		public _IcctalkPMEvents_EventProvider(object container)
 		{
 			// Throws InvalidCastException if the object does not expose connection points.
@@ -148,6 +164,25 @@ namespace cctalk
 			// time.
 			typeof(object).GetMethod("Finalize",System.Reflection.BindingFlags.NonPublic|System.Reflection.BindingFlags.Instance).Invoke(this,null);
 			System.GC.SuppressFinalize(this);
+		}
+		~_IcctalkPMEvents_EventProvider()
+		{
+			// Unadvises every sink still listed and releases the connection point; a finalizer
+			// must not throw, so any failure is swallowed.
+			try
+			{
+				if(m_ConnectionPoint!=null)
+				{
+					foreach(_IcctalkPMEvents_SinkHelper helper in m_aEventSinkHelpers)
+					{
+						m_ConnectionPoint.Unadvise(helper.m_dwCookie);
+					}
+					System.Runtime.InteropServices.Marshal.ReleaseComObject(m_ConnectionPoint);
+				}
+			}
+			catch(System.Exception)
+			{
+			}
 		}
 		
 		private System.Runtime.InteropServices.ComTypes.IConnectionPointContainer m_ConnectionPointContainer;

@@ -76,6 +76,30 @@ namespace cctalk
         public virtual extern void Disconnect();
         [MethodImpl(MethodImplOptions.InternalCall), DispId(10)]
         public virtual extern void Selftest();
+        public virtual extern event _IcctalkPMEvents_TransferEventHandler Transfer;
+        public virtual extern event _IcctalkPMEvents_CoinEventEventHandler CoinEvent;
+        public virtual extern event _IcctalkPMEvents_ErrorEventHandler Error;
+    }
+
+    /// <summary>
+    /// The coclass interface: what a program declares and creates; New on it makes a CcctalkPMClass.
+    /// </summary>
+    [CoClass(typeof(CcctalkPMClass)), Guid("CBA747A4-39A1-4FF5-BE2E-1E6C9FEA5975")]
+    [ComImport]
+    public interface CcctalkPM : IcctalkPM, _IcctalkPMEvents_Event
+    {
+    }
+
+    /// <summary>
+    /// The .NET events of _IcctalkPMEvents; the runtime hands a subscription on the COM object to
+    /// _IcctalkPMEvents_EventProvider.
+    /// </summary>
+    [ComEventInterface(typeof(_IcctalkPMEvents), typeof(_IcctalkPMEvents_EventProvider)), TypeLibType((short) 0x10), ComVisible(false)]
+    public interface _IcctalkPMEvents_Event
+    {
+        event _IcctalkPMEvents_TransferEventHandler Transfer;
+        event _IcctalkPMEvents_CoinEventEventHandler CoinEvent;
+        event _IcctalkPMEvents_ErrorEventHandler Error;
     }
 
     /// <summary>

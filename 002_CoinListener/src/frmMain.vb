@@ -37,12 +37,169 @@ Public Class frmMain
     Private Shared Function GetPrivateProfileString(ByVal lpAppName As String, ByVal lpKeyName As String, ByVal lpDefault As String, ByVal lpReturnedString As StringBuilder, ByVal nSize As Integer, ByVal lpFileName As String) As Integer
     End Function
 
+    ' Reads the parallel port; the coin checker's status register is at 889.
+    Private Declare Function Inp Lib "inpout32.dll" Alias "Inp32" (ByVal PortAddress As Short) As Short
+
     Public Sub New()
         InitializeComponent()
         AddHandler Me.Load, AddressOf frmMain_Load
     End Sub
 
-    Private Sub cc_Error(ByVal ErrorCode As System.Byte)
+    ''' <summary>
+    ''' The host starts the listener with /hide. Reads the settings, shows the licence state and
+    ''' connects the device named in the settings.
+    ''' </summary>
+    Private Sub frmMain_Load(sender As Object, e As EventArgs)
+        startInfo = Command()
+        If InStr(LCase(startInfo), "/hide") > 0 Then HideMe = True
+
+        iNetDesktop_CoinChecker_Type = ReadSetting("CoinChecker", "Type")
+        iNetDesktop_CoinChecker_Serial = ReadSetting("CoinChecker", "Serial")
+        inetdesktop_coinchecker_channel1_portid = ReadSetting("CoinChecker", "Channel1_PortID")
+        inetdesktop_coinchecker_channel1_value = ReadSetting("CoinChecker", "Channel1_Value")
+        inetdesktop_coinchecker_channel2_portid = ReadSetting("CoinChecker", "Channel2_PortID")
+        inetdesktop_coinchecker_channel2_value = ReadSetting("CoinChecker", "Channel2_Value")
+        inetdesktop_coinchecker_channel3_portid = ReadSetting("CoinChecker", "Channel3_PortID")
+        inetdesktop_coinchecker_channel3_value = ReadSetting("CoinChecker", "Channel3_Value")
+        inetdesktop_coinchecker_channel4_portid = ReadSetting("CoinChecker", "Channel4_PortID")
+        inetdesktop_coinchecker_channel4_value = ReadSetting("CoinChecker", "Channel4_Value")
+        inetdesktop_coinchecker_channel5_portid = ReadSetting("CoinChecker", "Channel5_PortID")
+        inetdesktop_coinchecker_channel5_value = ReadSetting("CoinChecker", "Channel5_Value")
+        inetdesktop_coinchecker_channel6_portid = ReadSetting("CoinChecker", "Channel6_PortID")
+        inetdesktop_coinchecker_channel6_value = ReadSetting("CoinChecker", "Channel6_Value")
+        inetdesktop_coinchecker_channel7_portid = ReadSetting("CoinChecker", "Channel7_PortID")
+        inetdesktop_coinchecker_channel7_value = ReadSetting("CoinChecker", "Channel7_Value")
+        inetdesktop_coinchecker_channel8_portid = ReadSetting("CoinChecker", "Channel8_PortID")
+        inetdesktop_coinchecker_channel8_value = ReadSetting("CoinChecker", "Channel8_Value")
+        Session_Credit_Currency = ReadSetting("Session", "Credit_Currency")
+
+        ' Licence: a stored key counts only while its signature verifies and its date lies ahead.
+        gResponseKey = ReadLicenceValue("ResponseKey")
+        Dim ValidDate As String = GetValidDate(gResponseKey)
+        If ValidDate <> "" Then
+            SetExpirationDate(ValidDate)
+            If Not HasExpired() Then
+                gActivationOK = True
+                gValidDate = ConvertDate(ValidDate)
+                lbl_State.Text = "PlugIn expiration date: " & gValidDate
+                lbl_Stats.Text = "Running..."
+                tmrExpiration.Enabled = True
+            End If
+        End If
+        If Not gActivationOK Then lbl_State.Text = "PlugIn expiration date: Expired!"
+
+        TimerCheckStreamFile.Enabled = True
+
+        Select Case UCase(iNetDesktop_CoinChecker_Type)
+            Case "LPT" : ComboBoxCoinCheckerType.SelectedIndex = 1
+            Case "CCTALK" : ComboBoxCoinCheckerType.SelectedIndex = 2
+            Case Else : ComboBoxCoinCheckerType.SelectedIndex = 0
+        End Select
+        If ComboBoxCoinCheckerType.SelectedIndex > 0 Then btnConnect_Click(btnConnect, EventArgs.Empty)
+    End Sub
+
+    Private Function ReadSetting(ByVal Section As String, ByVal Key As String) As String
+        Dim Value As New StringBuilder(255)
+        GetPrivateProfileString(Section, Key, "", Value, Value.Capacity, gAppPath & "CoinListener.ini")
+        Return Value.ToString()
+    End Function
+
+    ''' <summary>
+    ''' Counts a coin for the slot whose PortID is Channel and, while the plug-in is activated,
+    ''' tells the host its value. A channel that no slot has is logged and not counted.
+    ''' </summary>
+    Private Sub iNetCoinEvent(ByVal Channel As String, ByVal Source As String)
+        Dim PortIDs() As String = {inetdesktop_coinchecker_channel1_portid, inetdesktop_coinchecker_channel2_portid, inetdesktop_coinchecker_channel3_portid, inetdesktop_coinchecker_channel4_portid, inetdesktop_coinchecker_channel5_portid, inetdesktop_coinchecker_channel6_portid, inetdesktop_coinchecker_channel7_portid, inetdesktop_coinchecker_channel8_portid}
+        Dim Values() As String = {inetdesktop_coinchecker_channel1_value, inetdesktop_coinchecker_channel2_value, inetdesktop_coinchecker_channel3_value, inetdesktop_coinchecker_channel4_value, inetdesktop_coinchecker_channel5_value, inetdesktop_coinchecker_channel6_value, inetdesktop_coinchecker_channel7_value, inetdesktop_coinchecker_channel8_value}
+        Dim Counters() As TextBox = {txtCounter1, txtCounter2, txtCounter3, txtCounter4, txtCounter5, txtCounter6, txtCounter7, txtCounter8}
+
+        Dim Slot As Integer = Array.IndexOf(PortIDs, Channel)
+        If Channel = "" Or Slot < 0 Then
+            ListBoxLog.Items.Add(Source & ": unknown channel " & Channel)
+            Exit Sub
+        End If
+
+        Counters(Slot).Text = Val(Counters(Slot).Text) + 1
+        Dim Value As String = ChangeValue(Values(Slot))
+        LPortID.Text = Channel
+        LValue.Text = Value
+        LCurrency.Text = Session_Credit_Currency
+
+        Dim Line As String = Source & ": Channel " & Channel & ", Value " & Value & " " & Session_Credit_Currency
+        ListBoxLog.Items.Add(Line)
+        AddCCLog(Line)
+        If gActivationOK Then SendDataF(1, Value)
+    End Sub
+
+    ''' <summary>
+    ''' One message file for the host: Prefix, a new GUID and ".temp" in the program's folder.
+    ''' </summary>
+    Private Function GetDBTempName(ByVal Prefix As String) As String
+        Return gAppPath & Prefix & CreateGUID() & ".temp"
+    End Function
+
+    Private Sub ShowChannelTable()
+        txtPortID1.Text = inetdesktop_coinchecker_channel1_portid
+        txtPortID2.Text = inetdesktop_coinchecker_channel2_portid
+        txtPortID3.Text = inetdesktop_coinchecker_channel3_portid
+        txtPortID4.Text = inetdesktop_coinchecker_channel4_portid
+        txtPortID5.Text = inetdesktop_coinchecker_channel5_portid
+        txtPortID6.Text = inetdesktop_coinchecker_channel6_portid
+        txtPortID7.Text = inetdesktop_coinchecker_channel7_portid
+        txtPortID8.Text = inetdesktop_coinchecker_channel8_portid
+        txtValue1.Text = inetdesktop_coinchecker_channel1_value
+        txtValue2.Text = inetdesktop_coinchecker_channel2_value
+        txtValue3.Text = inetdesktop_coinchecker_channel3_value
+        txtValue4.Text = inetdesktop_coinchecker_channel4_value
+        txtValue5.Text = inetdesktop_coinchecker_channel5_value
+        txtValue6.Text = inetdesktop_coinchecker_channel6_value
+        txtValue7.Text = inetdesktop_coinchecker_channel7_value
+        txtValue8.Text = inetdesktop_coinchecker_channel8_value
+    End Sub
+
+    Private Sub Load_LPT()
+        ShowChannelTable()
+        LType.Text = "LPT"
+        TestPort = "LPT"
+        ListBoxLog.Items.Add("LPT coin checker connected")
+        TimerCheckLPT.Enabled = True
+    End Sub
+
+    ''' <summary>
+    ''' Connects the ccTalk acceptor on the COM port from the setting Serial. On failure the
+    ''' component is released and TimerReconnect retries.
+    ''' </summary>
+    Private Function Load_ccTalk() As Boolean
+        Try
+            cc = CreateObject("cctalk.cctalkPM")
+            cc.Connect(iNetDesktop_CoinChecker_Serial)
+        Catch ex As Exception
+            ListBoxLog.Items.Add("ccTalk: no connection on COM" & iNetDesktop_CoinChecker_Serial & ": " & ex.Message)
+            cc = Nothing
+            TimerReconnect.Enabled = True
+            Return False
+        End Try
+        LType.Text = "ccTalk"
+        ShowChannelTable()
+        TestPort = "ccTalk"
+        TimerCheckccTalk.Enabled = True
+        ListBoxLog.Items.Add("ccTalk coin acceptor connected on COM" & iNetDesktop_CoinChecker_Serial)
+        Return True
+    End Function
+
+    Private Sub UnLoad_ccTalk()
+        TimerCheckccTalk.Enabled = False
+        If cc IsNot Nothing Then
+            cc.Disconnect()
+            cc = Nothing
+        End If
+    End Sub
+
+    Private Sub cc_CoinEvent(ByVal Channel As System.Byte) Handles cc.CoinEvent
+        LastccTalkChannel = Channel
+    End Sub
+
+    Private Sub cc_Error(ByVal ErrorCode As System.Byte) Handles cc.Error
         ListBoxLog.Items.Add("Error: ccTalk-General; Code: " & ErrorCode)
         ' Each error is appended to the log; FileMode.Append creates the file if it is missing.
         Dim FS As New System.IO.FileStream(gAppPath & "module_cc_Error.log", IO.FileMode.Append)
@@ -280,7 +437,7 @@ Public Class frmMain
         SendDataF(0, "Reset")
     End Sub
 
-    Private Sub cc_Transfer(data As Object)
+    Private Sub cc_Transfer(data As Object) Handles cc.Transfer
 
     End Sub
 
