@@ -43,7 +43,7 @@ Module modActivation
     Public Function GetValidDate(ByVal ResponseKey As String) As String
         Try
             Dim ValidDate As String = Left(ResponseKey, 8)
-            If Not Date.TryParseExact(ValidDate, "yyyyMMdd", Globalization.CultureInfo.InvariantCulture, Globalization.DateTimeStyles.None, Nothing) Then Return ""
+            ConvertDate(ValidDate) ' throws, and so gives "", unless the key starts with a date
             Dim Signature() As Byte = Convert.FromBase64String(Mid(ResponseKey, 9))
             Using RSA As New RSACryptoServiceProvider()
                 RSA.FromXmlString(VendorKey)
