@@ -196,6 +196,8 @@ Public Class frmMain
     End Sub
 
     Private Sub cc_CoinEvent(ByVal Channel As System.Byte) Handles cc.CoinEvent
+        ' A coin that the timer has not forwarded yet is forwarded first, so none is lost.
+        If LastccTalkChannel <> 0 Then TimerCheckccTalk_Tick(Me, EventArgs.Empty)
         LastccTalkChannel = Channel
     End Sub
 
@@ -289,8 +291,8 @@ Public Class frmMain
     Public LastccTalkChannel As String
 
     ''' <summary>
-    ''' Only the channel set most recently before a tick is forwarded. It is then cleared so one
-    ''' insertion is reported once.
+    ''' Forwards the channel that cc_CoinEvent kept, then clears it so one insertion is reported
+    ''' once.
     ''' </summary>
     Private Sub TimerCheckccTalk_Tick(sender As Object, e As System.EventArgs) Handles TimerCheckccTalk.Tick
         If LastccTalkChannel <> 0 Then
@@ -403,7 +405,7 @@ Public Class frmMain
 
     ''' <summary>
     ''' Indexes follow the combo items: 0 is the placeholder, 1 is LPT and 2 is USB ccTalk. Each
-    ''' mode shuts the other down before loading.
+    ''' mode shuts the other down, and ccTalk its own earlier connection, before loading.
     ''' </summary>
     Private Sub btnConnect_Click(sender As Object, e As EventArgs) Handles btnConnect.Click
         If ComboBoxCoinCheckerType.SelectedIndex = 0 Then
@@ -419,6 +421,9 @@ Public Class frmMain
 
         If ComboBoxCoinCheckerType.SelectedIndex = 2 Then
             Unload_LPT()
+            ' The component connected before, or its retries, would keep the COM port.
+            TimerReconnect.Enabled = False
+            UnLoad_ccTalk()
             Load_ccTalk()
         End If
     End Sub

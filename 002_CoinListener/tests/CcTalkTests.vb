@@ -26,6 +26,19 @@ Public Class CcTalkTests
     End Sub
 
     <Fact>
+    Public Sub ConnectingAgainKeepsThePortAndEveryCoin()
+        Dim Listener As frmMain = Connect()
+        File.WriteAllText(gAppPath & "COM3", "")
+        Listener.btnConnect.PerformClick()
+        Assert.False(Listener.TimerReconnect.Enabled)
+        Listener.btnConnect.PerformClick()
+        Assert.True(Listener.TimerCheckccTalk.Enabled)
+
+        File.AppendAllText(gAppPath & "COM3", "3 1" & vbLf & "3 1" & vbLf)
+        Assert.True(WaitFor(Function() Listener.txtCounter1.Text = "2"))
+    End Sub
+
+    <Fact>
     Public Sub ConnectRetriesUntilThePortCanBeOpened()
         Dim Listener As frmMain = Connect()
         Assert.True(Listener.TimerReconnect.Enabled)

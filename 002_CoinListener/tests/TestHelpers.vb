@@ -6,6 +6,8 @@
 Public MustInherit Class ListenerTest
     Implements IDisposable
 
+    Private Started As frmMain
+
     Protected Sub New()
         ' The program runs its form on a message loop; the ccTalk component posts its events there.
         Threading.SynchronizationContext.SetSynchronizationContext(New WindowsFormsSynchronizationContext())
@@ -30,6 +32,7 @@ Public MustInherit Class ListenerTest
         File.WriteAllText(gAppPath & "CoinListener.ini", Ini & "[Session]" & vbLf & "Credit_Currency=" & Currency & vbLf)
         Dim Listener As frmMain = Global.CoinListener.My.MyProject.Forms.frmMain
         Listener.Show()
+        Started = Listener
         Return Listener
     End Function
 
@@ -98,6 +101,8 @@ Public MustInherit Class ListenerTest
     End Class
 
     Public Sub Dispose() Implements IDisposable.Dispose
+        ' Closing, as the user does, releases the COM port for the next test.
+        If Started IsNot Nothing AndAlso Not Started.IsDisposed Then Started.Close()
         Global.CoinListener.My.MyProject.Forms.frmMain = Nothing
         KillResponseKey()
         gActivationOK = False

@@ -2,8 +2,10 @@
 // line. CreateObject("cctalk.cctalkPM") finds it by its ProgId when its DLL lies in the program's
 // folder. The serial port COM<n> is the text file COM<n> in the current folder: each line appended
 // while connected is one entry of the acceptor's credit buffer, "A B". A above 0 is a coin accepted
-// on channel A (B is the sorter path); A = 0 is the error code B.
+// on channel A (B is the sorter path); A = 0 is the error code B. As a serial port, COM<n> is held
+// by one connection at a time.
 using System;
+using System.Collections.Generic;
 using System.IO;
 using System.Runtime.InteropServices;
 using System.Threading;
@@ -23,11 +25,22 @@ namespace cctalkStub
         private Timer poll;
         private SynchronizationContext caller;
         private string pending = "";
+        private string port;
+        private static readonly HashSet<string> held = new HashSet<string>();
 
         public void Connect(byte COM_Port)
         {
             // Throws as the component does when the port can't be opened.
             var stream = new FileStream("COM" + COM_Port, FileMode.Open, FileAccess.Read, FileShare.ReadWrite | FileShare.Delete);
+            lock (held)
+            {
+                if (!held.Add(stream.Name))
+                {
+                    stream.Dispose();
+                    throw new IOException("COM" + COM_Port + " is in use");
+                }
+            }
+            port = stream.Name;
             stream.Seek(0, SeekOrigin.End);
             lock (gate)
             {
@@ -47,6 +60,8 @@ namespace cctalkStub
                 poll = null;
                 line = null;
                 pending = "";
+                lock (held) held.Remove(port);
+                port = null;
             }
         }
 
