@@ -25,7 +25,6 @@ namespace cctalkStub
         private Timer poll;
         private SynchronizationContext caller;
         private string pending = "";
-        private string port;
         private static readonly HashSet<string> held = new HashSet<string>();
 
         public void Connect(byte COM_Port)
@@ -40,7 +39,6 @@ namespace cctalkStub
                     throw new IOException("COM" + COM_Port + " is in use");
                 }
             }
-            port = stream.Name;
             stream.Seek(0, SeekOrigin.End);
             lock (gate)
             {
@@ -56,12 +54,14 @@ namespace cctalkStub
             lock (gate)
             {
                 if (poll != null) poll.Dispose();
-                if (line != null) line.Dispose();
+                if (line != null)
+                {
+                    lock (held) held.Remove(((FileStream)line.BaseStream).Name);
+                    line.Dispose();
+                }
                 poll = null;
                 line = null;
                 pending = "";
-                lock (held) held.Remove(port);
-                port = null;
             }
         }
 
