@@ -4,11 +4,9 @@ namespace cctalk
 	{
 		private void Init()
 		{
-			System.Runtime.InteropServices.ComTypes.IConnectionPoint tmp=null;
 			// Identifies the event interface whose connection point is requested.
 			System.Guid built_in_guid=new System.Guid(0x35623af4,0x1b90,0x4320,0x9a,0x08,0xe4,0x1d,0x20,0x21,0x46,0x5e);
-			m_ConnectionPointContainer.FindConnectionPoint(ref built_in_guid,out tmp);
-			m_ConnectionPoint=(System.Runtime.InteropServices.ComTypes.IConnectionPoint)tmp;
+			m_ConnectionPointContainer.FindConnectionPoint(ref built_in_guid,out m_ConnectionPoint);
 			m_aEventSinkHelpers=new System.Collections.ArrayList();
 		}
 		
@@ -20,11 +18,9 @@ namespace cctalk
 			{
 				if(m_ConnectionPoint==null) Init();
 				_IcctalkPMEvents_SinkHelper helper=new _IcctalkPMEvents_SinkHelper();
-				int cookie=0;
 				// Each handler gets its own sink and its own Advise cookie, and Unadvise needs
 				// that cookie later.
-				m_ConnectionPoint.Advise(helper,out cookie);
-				helper.m_dwCookie=cookie;
+				m_ConnectionPoint.Advise(helper,out helper.m_dwCookie);
 				helper.m_TransferDelegate=handler;
 				m_aEventSinkHelpers.Add(helper);
 			}
@@ -67,9 +63,7 @@ namespace cctalk
 			{
 				if(m_ConnectionPoint==null) Init();
 				_IcctalkPMEvents_SinkHelper helper=new _IcctalkPMEvents_SinkHelper();
-				int cookie=0;
-				m_ConnectionPoint.Advise(helper,out cookie);
-				helper.m_dwCookie=cookie;
+				m_ConnectionPoint.Advise(helper,out helper.m_dwCookie);
 				helper.m_CoinEventDelegate=handler;
 				m_aEventSinkHelpers.Add(helper);
 			}
@@ -105,9 +99,7 @@ namespace cctalk
 			{
 				if(m_ConnectionPoint==null) Init();
 				_IcctalkPMEvents_SinkHelper helper=new _IcctalkPMEvents_SinkHelper();
-				int cookie=0;
-				m_ConnectionPoint.Advise(helper,out cookie);
-				helper.m_dwCookie=cookie;
+				m_ConnectionPoint.Advise(helper,out helper.m_dwCookie);
 				helper.m_ErrorDelegate=handler;
 				m_aEventSinkHelpers.Add(helper);
 			}

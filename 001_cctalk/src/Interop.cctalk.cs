@@ -64,7 +64,7 @@ namespace cctalk
     /// ComImport with extern InternalCall members: the runtime routes each call to the COM object
     /// by DispId, so these DispIds must match the type library's.
     /// </summary>
-    [TypeLibType((short) 2), DefaultMember("Coins"), ClassInterface((short) 0), ComSourceInterfaces("cctalk._IcctalkPMEvents\0\0"), Guid("6A7CAEB2-C70D-4FC1-83F0-A52E40185BC2")]
+    [TypeLibType(TypeLibTypeFlags.FCanCreate), DefaultMember("Coins"), ClassInterface(ClassInterfaceType.None), ComSourceInterfaces("cctalk._IcctalkPMEvents\0\0"), Guid("6A7CAEB2-C70D-4FC1-83F0-A52E40185BC2")]
     [ComImport]
     public class CcctalkPMClass : IcctalkPM, CcctalkPM, _IcctalkPMEvents_Event
     {
@@ -94,7 +94,7 @@ namespace cctalk
     /// The .NET events of _IcctalkPMEvents; the runtime hands a subscription on the COM object to
     /// _IcctalkPMEvents_EventProvider.
     /// </summary>
-    [ComEventInterface(typeof(_IcctalkPMEvents), typeof(_IcctalkPMEvents_EventProvider)), TypeLibType((short) 0x10), ComVisible(false)]
+    [ComEventInterface(typeof(_IcctalkPMEvents), typeof(_IcctalkPMEvents_EventProvider)), TypeLibType(TypeLibTypeFlags.FHidden), ComVisible(false)]
     public interface _IcctalkPMEvents_Event
     {
         event _IcctalkPMEvents_TransferEventHandler Transfer;
@@ -106,7 +106,7 @@ namespace cctalk
     /// The DispIds must equal those on the coclass methods above, or calls through either path
     /// reach different members.
     /// </summary>
-    [TypeLibType((short) 0x1040), DefaultMember("Coins"), Guid("CBA747A4-39A1-4FF5-BE2E-1E6C9FEA5975")]
+    [TypeLibType(TypeLibTypeFlags.FDual | TypeLibTypeFlags.FDispatchable), DefaultMember("Coins"), Guid("CBA747A4-39A1-4FF5-BE2E-1E6C9FEA5975")]
     [ComImport]
     public interface IcctalkPM
     {
@@ -124,7 +124,7 @@ namespace cctalk
     /// Dispatch-only event interface; the component calls these DispIds (1 to 3), so the sink's
     /// methods must keep these signatures.
     /// </summary>
-    [TypeLibType((short) 0x1000), InterfaceType((short) 2), Guid("35623AF4-1B90-4320-9A08-E41D2021465E")]
+    [TypeLibType(TypeLibTypeFlags.FDispatchable), InterfaceType(ComInterfaceType.InterfaceIsIDispatch), Guid("35623AF4-1B90-4320-9A08-E41D2021465E")]
     [ComImport]
     public interface _IcctalkPMEvents
     {
