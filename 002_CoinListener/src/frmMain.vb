@@ -283,9 +283,7 @@ Public Class frmMain
     ''' between machines with the same code page.
     ''' </summary>
     Public Function FromBase64(ByVal sText As String) As String
-        Dim DathAnsi() As Byte
-        DathAnsi = System.Convert.FromBase64String(sText)
-        Return System.Text.Encoding.Default.GetString(DathAnsi)
+        Return System.Text.Encoding.Default.GetString(System.Convert.FromBase64String(sText))
     End Function
 
     Public LastccTalkChannel As String
@@ -301,10 +299,7 @@ Public Class frmMain
         End If
     End Sub
 
-    Private TimerCheckLPT_TickKeep1 As Integer
-    Private TimerCheckLPT_TickKeep2 As Integer
-    Private TimerCheckLPT_TickKeep3 As Integer
-    Private TimerCheckLPT_TickValue2 As Integer
+    Private LastLPTValue As Integer
 
     ''' <summary>
     ''' Reports a reading only when it differs from the last one kept. 120 and 127 clear the kept
@@ -312,19 +307,16 @@ Public Class frmMain
     ''' 120, 88, 88, 127, 88 gives two events for "88".
     ''' </summary>
     Private Sub TimerCheckLPT_Tick(sender As Object, e As System.EventArgs) Handles TimerCheckLPT.Tick
-        If TimerCheckLPT_TickKeep1 = Nothing Then TimerCheckLPT_TickKeep1 = 0
-        If TimerCheckLPT_TickKeep2 = Nothing Then TimerCheckLPT_TickKeep2 = 0
-        If TimerCheckLPT_TickKeep3 = Nothing Then TimerCheckLPT_TickKeep3 = 0
-        Dim TimerCheckLPT_TickValue As Integer = Inp(889)
+        Dim Value As Integer = Inp(889)
 
-        If TimerCheckLPT_TickValue2 <> TimerCheckLPT_TickValue Then
-            If TimerCheckLPT_TickValue = 120 Or TimerCheckLPT_TickValue = 127 Then
-                If TimerCheckLPT_TickValue2 <> TimerCheckLPT_TickValue Then
-                    TimerCheckLPT_TickValue2 = 0
+        If LastLPTValue <> Value Then
+            If Value = 120 Or Value = 127 Then
+                If LastLPTValue <> Value Then
+                    LastLPTValue = 0
                 End If
-            ElseIf TimerCheckLPT_TickValue <> 0 Then
-                TimerCheckLPT_TickValue2 = TimerCheckLPT_TickValue
-                iNetCoinEvent(Trim(TimerCheckLPT_TickValue), "LPT")
+            ElseIf Value <> 0 Then
+                LastLPTValue = Value
+                iNetCoinEvent(Trim(Value), "LPT")
             End If
         End If
     End Sub
@@ -352,9 +344,7 @@ Public Class frmMain
     End Sub
 
     Public Function ToBase64(ByVal sText As String) As String
-        Dim DathAnsi() As Byte
-        DathAnsi = System.Text.Encoding.Default.GetBytes(sText)
-        Return System.Convert.ToBase64String(DathAnsi)
+        Return System.Convert.ToBase64String(System.Text.Encoding.Default.GetBytes(sText))
     End Function
 
     ''' <summary>
