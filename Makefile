@@ -1,6 +1,6 @@
 # Builds the stand-ins in stubs/, tests both parts and starts the program with the stand-ins.
 STUBS := $(CURDIR)/stubs/bin
-APP := $(CURDIR)/002_CoinListener/src/bin/Debug/net48
+APP := $(CURDIR)/CoinListener/src/bin/Debug/net48
 # kernel32 is preloaded (Mono maps it to the process itself); inpout32 is found on the library path.
 WITH_STUBS := LD_PRELOAD=$(STUBS)/libkernel32.so LD_LIBRARY_PATH=$(STUBS)
 
@@ -11,11 +11,11 @@ $(STUBS)/lib%.so: stubs/%.c
 	gcc -shared -fPIC -O2 -Wall -o $@ $<
 
 test: stubs
-	$(WITH_STUBS) xvfb-run -a dotnet test 001_cctalk/tests
-	$(WITH_STUBS) xvfb-run -a dotnet test 002_CoinListener/tests
+	$(WITH_STUBS) xvfb-run -a dotnet test cctalk/tests
+	$(WITH_STUBS) xvfb-run -a dotnet test CoinListener/tests
 
 run: stubs
-	dotnet build 002_CoinListener/src
+	dotnet build CoinListener/src
 	dotnet build stubs/cctalk -o $(APP)
 	cd $(APP) && $(WITH_STUBS) mono CoinListener.exe $(ARGS)
 
